@@ -139,4 +139,12 @@ Namespace My
             End Set
         End Property
     End Class
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.JackListener.My.MySettings
+            Get
+                Return Global.JackListener.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
