@@ -6,7 +6,7 @@ Public Class NotificationClient
     Public oldkey As String = ""
 
     Private Sub IMMNotificationClient_OnPropertyValueChanged(pwstrDeviceId As String, key As PropertyKey) Implements IMMNotificationClient.OnPropertyValueChanged
-
+        oldkey = key.formatId.ToString() & "," & key.propertyId
     End Sub
 
     Private Sub IMMNotificationClient_OnDeviceStateChanged(deviceId As String, newState As DeviceState) Implements IMMNotificationClient.OnDeviceStateChanged
