@@ -11,6 +11,7 @@ Partial Class Form1
         Me.IntervalLabel = New Label()
         Me.IntervalUpDown = New NumericUpDown()
         Me.ForceModeCheckBox = New CheckBox()
+        Me.Timer1 = New Timer()
         Me.EnableListenerCheckBox.AutoSize = True
         Me.EnableListenerCheckBox.Location = New Point(12, 12)
         Me.EnableListenerCheckBox.Text = "Enable listener"
@@ -36,6 +37,7 @@ Partial Class Form1
         Me.ForceModeCheckBox.Location = New Point(12, 128)
         Me.ForceModeCheckBox.Text = "Force mode"
         Me.ForceModeCheckBox.DataBindings.Add(New Binding("Checked", My.Settings, "ForcMode", True, DataSourceUpdateMode.OnPropertyChanged))
+        Me.Timer1.Enabled = True
         Me.ClientSize = New Size(280, 160)
         Me.Controls.Add(Me.EnableListenerCheckBox)
         Me.Controls.Add(Me.SpeakerVolLabel)
@@ -56,4 +58,5 @@ Partial Class Form1
     Friend WithEvents IntervalLabel As Label
     Friend WithEvents IntervalUpDown As NumericUpDown
     Friend WithEvents ForceModeCheckBox As CheckBox
+    Friend WithEvents Timer1 As Timer
 End Class
