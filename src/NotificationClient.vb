@@ -25,20 +25,24 @@ Public Class NotificationClient
     End Sub
 
     Public Function GetCurrentSpeakerVolume() As Integer
-        Dim DeviceEnumerator As New NAudio.CoreAudioApi.MMDeviceEnumerator
-        ' The default device is looked up on every call, so a change of default device is
-        ' followed.
-        Dim device = DeviceEnumerator.GetDefaultAudioEndpoint(NAudio.CoreAudioApi.DataFlow.Render, NAudio.CoreAudioApi.Role.Multimedia)
-        ' CInt rounds to the nearest integer, with halves going to the even number. For example, a
-        ' scalar of 0.125 gives 12.5, which becomes 12.
-        Return CInt(device.AudioEndpointVolume.MasterVolumeLevelScalar * 100)
+        Using DeviceEnumerator As New NAudio.CoreAudioApi.MMDeviceEnumerator
+            ' The default device is looked up on every call, so a change of default device is
+            ' followed.
+            Using device = DeviceEnumerator.GetDefaultAudioEndpoint(NAudio.CoreAudioApi.DataFlow.Render, NAudio.CoreAudioApi.Role.Multimedia)
+                ' CInt rounds to the nearest integer, with halves going to the even number. For example, a
+                ' scalar of 0.125 gives 12.5, which becomes 12.
+                Return CInt(device.AudioEndpointVolume.MasterVolumeLevelScalar * 100)
+            End Using
+        End Using
     End Function
 
     Public Sub setCurrentSpeakerVolume(Val As Integer)
-        Dim DeviceEnumerator As New NAudio.CoreAudioApi.MMDeviceEnumerator
-        Dim device = DeviceEnumerator.GetDefaultAudioEndpoint(NAudio.CoreAudioApi.DataFlow.Render, NAudio.CoreAudioApi.Role.Multimedia)
-        ' "/" always yields a Double, so 50 becomes 0.5 rather than integer 0. Val is meant to be
-        ' 0–100.
-        device.AudioEndpointVolume.MasterVolumeLevelScalar = Val / 100
+        Using DeviceEnumerator As New NAudio.CoreAudioApi.MMDeviceEnumerator
+            Using device = DeviceEnumerator.GetDefaultAudioEndpoint(NAudio.CoreAudioApi.DataFlow.Render, NAudio.CoreAudioApi.Role.Multimedia)
+                ' "/" always yields a Double, so 50 becomes 0.5 rather than integer 0. Val is meant to be
+                ' 0–100.
+                device.AudioEndpointVolume.MasterVolumeLevelScalar = Val / 100
+            End Using
+        End Using
     End Sub
 End Class
